@@ -62,7 +62,7 @@ Partial Class MainForm
         Me.MainTabControl.Name = "MainTabControl"
         Me.MainTabControl.SelectedTabFont = New System.Drawing.Font("Segoe UI", 9.75!, System.Drawing.FontStyle.Underline)
         Me.MainTabControl.SelectedTabIndex = 0
-        Me.MainTabControl.Size = New System.Drawing.Size(410, 34)
+        Me.MainTabControl.Size = New System.Drawing.Size(410, 110)
         Me.MainTabControl.Style = DevComponents.DotNetBar.eTabStripStyle.Office2007Document
         Me.MainTabControl.TabIndex = 1
         Me.MainTabControl.TabLayoutType = DevComponents.DotNetBar.eTabLayoutType.FixedWithNavigationBox
@@ -80,7 +80,7 @@ Partial Class MainForm
         Me.TabControlPanel1.Location = New System.Drawing.Point(0, 26)
         Me.TabControlPanel1.Name = "TabControlPanel1"
         Me.TabControlPanel1.Padding = New System.Windows.Forms.Padding(1)
-        Me.TabControlPanel1.Size = New System.Drawing.Size(410, 8)
+        Me.TabControlPanel1.Size = New System.Drawing.Size(410, 84)
         Me.TabControlPanel1.Style.Alignment = System.Drawing.StringAlignment.Center
         Me.TabControlPanel1.Style.BackColor1.Color = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(248, Byte), Integer), CType(CType(208, Byte), Integer))
         Me.TabControlPanel1.Style.BackColor2.Color = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(198, Byte), Integer), CType(CType(117, Byte), Integer))
@@ -100,7 +100,7 @@ Partial Class MainForm
         '
         Me.SecondLabelX.BackgroundStyle.Class = ""
         Me.SecondLabelX.BackgroundStyle.CornerType = DevComponents.DotNetBar.eCornerType.Square
-        Me.SecondLabelX.Location = New System.Drawing.Point(172, -25)
+        Me.SecondLabelX.Location = New System.Drawing.Point(274, 14)
         Me.SecondLabelX.Name = "SecondLabelX"
         Me.SecondLabelX.Size = New System.Drawing.Size(60, 23)
         Me.SecondLabelX.TabIndex = 34
@@ -113,7 +113,7 @@ Partial Class MainForm
         '
         Me.MinuteLabelX.BackgroundStyle.Class = ""
         Me.MinuteLabelX.BackgroundStyle.CornerType = DevComponents.DotNetBar.eCornerType.Square
-        Me.MinuteLabelX.Location = New System.Drawing.Point(73, -25)
+        Me.MinuteLabelX.Location = New System.Drawing.Point(175, 14)
         Me.MinuteLabelX.Name = "MinuteLabelX"
         Me.MinuteLabelX.Size = New System.Drawing.Size(60, 23)
         Me.MinuteLabelX.TabIndex = 33
@@ -126,7 +126,7 @@ Partial Class MainForm
         '
         Me.HourLabelX.BackgroundStyle.Class = ""
         Me.HourLabelX.BackgroundStyle.CornerType = DevComponents.DotNetBar.eCornerType.Square
-        Me.HourLabelX.Location = New System.Drawing.Point(-27, -25)
+        Me.HourLabelX.Location = New System.Drawing.Point(75, 14)
         Me.HourLabelX.Name = "HourLabelX"
         Me.HourLabelX.Size = New System.Drawing.Size(60, 23)
         Me.HourLabelX.TabIndex = 32
@@ -137,7 +137,7 @@ Partial Class MainForm
         Me.SecondIntegerInput.BackgroundStyle.Class = "DateTimeInputBackground"
         Me.SecondIntegerInput.BackgroundStyle.CornerType = DevComponents.DotNetBar.eCornerType.Square
         Me.SecondIntegerInput.ButtonFreeText.Shortcut = DevComponents.DotNetBar.eShortcut.F2
-        Me.SecondIntegerInput.Location = New System.Drawing.Point(172, -3)
+        Me.SecondIntegerInput.Location = New System.Drawing.Point(274, 40)
         Me.SecondIntegerInput.Name = "SecondIntegerInput"
         Me.SecondIntegerInput.ShowUpDown = True
         Me.SecondIntegerInput.Size = New System.Drawing.Size(60, 21)
@@ -148,7 +148,7 @@ Partial Class MainForm
         Me.MinuteIntegerInput.BackgroundStyle.Class = "DateTimeInputBackground"
         Me.MinuteIntegerInput.BackgroundStyle.CornerType = DevComponents.DotNetBar.eCornerType.Square
         Me.MinuteIntegerInput.ButtonFreeText.Shortcut = DevComponents.DotNetBar.eShortcut.F2
-        Me.MinuteIntegerInput.Location = New System.Drawing.Point(72, -3)
+        Me.MinuteIntegerInput.Location = New System.Drawing.Point(174, 40)
         Me.MinuteIntegerInput.Name = "MinuteIntegerInput"
         Me.MinuteIntegerInput.ShowUpDown = True
         Me.MinuteIntegerInput.Size = New System.Drawing.Size(60, 21)
@@ -159,7 +159,7 @@ Partial Class MainForm
         Me.HourIntegerInput.BackgroundStyle.Class = "DateTimeInputBackground"
         Me.HourIntegerInput.BackgroundStyle.CornerType = DevComponents.DotNetBar.eCornerType.Square
         Me.HourIntegerInput.ButtonFreeText.Shortcut = DevComponents.DotNetBar.eShortcut.F2
-        Me.HourIntegerInput.Location = New System.Drawing.Point(-27, -3)
+        Me.HourIntegerInput.Location = New System.Drawing.Point(75, 40)
         Me.HourIntegerInput.Name = "HourIntegerInput"
         Me.HourIntegerInput.ShowUpDown = True
         Me.HourIntegerInput.Size = New System.Drawing.Size(60, 21)
@@ -190,7 +190,7 @@ Partial Class MainForm
         Me.FromNowProgressBarX.ChunkColor = System.Drawing.Color.FromArgb(CType(CType(79, Byte), Integer), CType(CType(129, Byte), Integer), CType(CType(189, Byte), Integer))
         Me.FromNowProgressBarX.ChunkColor2 = System.Drawing.Color.FromArgb(CType(CType(59, Byte), Integer), CType(CType(93, Byte), Integer), CType(CType(138, Byte), Integer))
         Me.FromNowProgressBarX.Font = New System.Drawing.Font("Segoe UI", 9.75!, System.Drawing.FontStyle.Bold)
-        Me.FromNowProgressBarX.Location = New System.Drawing.Point(15, 836)
+        Me.FromNowProgressBarX.Location = New System.Drawing.Point(15, 340)
         Me.FromNowProgressBarX.Maximum = 1000
         Me.FromNowProgressBarX.Name = "FromNowProgressBarX"
         Me.FromNowProgressBarX.Size = New System.Drawing.Size(397, 23)
@@ -295,7 +295,7 @@ Partial Class MainForm
         Me.StartButtonX.BackColor = System.Drawing.Color.FromArgb(CType(CType(63, Byte), Integer), CType(CType(196, Byte), Integer), CType(CType(40, Byte), Integer))
         Me.StartButtonX.ColorTable = DevComponents.DotNetBar.eButtonColor.GreenWithBackground
         Me.StartButtonX.Font = New System.Drawing.Font("Segoe UI", 9.75!, System.Drawing.FontStyle.Bold)
-        Me.StartButtonX.Location = New System.Drawing.Point(98, 391)
+        Me.StartButtonX.Location = New System.Drawing.Point(98, 378)
         Me.StartButtonX.Name = "StartButtonX"
         Me.StartButtonX.Size = New System.Drawing.Size(236, 39)
         Me.StartButtonX.TabIndex = 26

@@ -92,7 +92,7 @@ Public Class UpdateForm
     Private Sub CheckThread()
         Try
             SetEnabled(False)
-            Dim XmlFile As New XmlTextReader(DataUrl)
+            Dim XmlFile As New XmlTextReader(My.Settings.DataUrl)
             XmlFile.DtdProcessing = DtdProcessing.Prohibit
             Application.DoEvents()
             Dim XmlDocument As New XmlDocument
@@ -131,7 +131,7 @@ Public Class UpdateForm
             SetText1("Скачивание")
             SetText2("Пожалуйста, подождите")
             SetText3("Не закрывайте окно до окончания скачивания!")
-            WebClient.DownloadFileAsync(New Uri(DownloadUrl), _
+            WebClient.DownloadFileAsync(New Uri(My.Settings.DownloadUrl), _
                 Path.Combine(Path.GetTempPath, "pctimer.update"))
             While WebClient.IsBusy
                 If UpdateCancel Then

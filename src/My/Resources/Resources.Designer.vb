@@ -23,6 +23,11 @@ Namespace My.Resources
         <Global.System.ComponentModel.EditorBrowsableAttribute(Global.System.ComponentModel.EditorBrowsableState.Advanced)>  _
         Friend ReadOnly Property ResourceManager() As Global.System.Resources.ResourceManager
             Get
+                If Object.ReferenceEquals(resourceMan, Nothing) Then
+                    Dim temp As Global.System.Resources.ResourceManager = New Global.System.Resources.ResourceManager("PC_Timer.Resources", GetType(Resources).Assembly)
+                    resourceMan = temp
+                End If
+                Return resourceMan
             End Get
         End Property
         
@@ -37,6 +42,15 @@ Namespace My.Resources
             Set(ByVal value As Global.System.Globalization.CultureInfo)
                 resourceCulture = value
             End Set
+        End Property
+        
+        '''<summary>
+        '''  Looks up a localized string similar to the program's release date (yyyy-MM-dd).
+        '''</summary>
+        Friend ReadOnly Property [Date]() As String
+            Get
+                Return ResourceManager.GetString("Date", resourceCulture)
+            End Get
         End Property
     End Module
 End Namespace
