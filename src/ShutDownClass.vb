@@ -36,15 +36,33 @@ Public Class ShutDownClass
         Dim Attributes As Int32
     End Structure
     Private Sub AdjustToken()
+        Const TOKEN_ADJUST_PRIVILEGES As Int32 = &H20
+        Const TOKEN_QUERY As Int32 = &H8
+        Const SE_PRIVILEGE_ENABLED As Int32 = &H2
+        Dim TokenHandle As Int32
+        Dim NewState As TOKEN_PRIVILEGES
+        Dim PreviousState As TOKEN_PRIVILEGES
+        Dim ReturnLength As Int32
+        OpenProcessToken(GetCurrentProcess(), TOKEN_ADJUST_PRIVILEGES Or TOKEN_QUERY, TokenHandle)
+        LookupPrivilegeValue("", "SeShutdownPrivilege", NewState.TheLuid)
+        NewState.PrivilegeCount = 1
+        NewState.Attributes = SE_PRIVILEGE_ENABLED
+        AdjustTokenPrivileges(TokenHandle, 0, NewState, Len(PreviousState), PreviousState, ReturnLength)
     End Sub
     Sub New()
         MyBase.New()
     End Sub
     Public Sub PowerOffWindows()
+        AdjustToken()
+        ExitWindowsEx(EnumExitWindows.WE_POWEROFF, 0)
     End Sub
     Public Sub SignOutWindows()
+        ExitWindowsEx(EnumExitWindows.WE_LOGOFF, 0)
     End Sub
     Public Sub RestartWindows()
+        AdjustToken()
+        ExitWindowsEx(EnumExitWindows.WE_REBOOT, 0)
     End Sub
+
 End Class
 #End Region
