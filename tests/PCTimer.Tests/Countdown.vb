@@ -31,6 +31,13 @@ Friend Class Countdown
         Find(Of Button)("StartButtonX").PerformClick()
     End Sub
 
+    ''' <summary>Types into the password box and presses its shortcut, F2.</summary>
+    Public Sub EnterPassword(ByVal Password As String)
+        Dim Box As TextBoxX = Find(Of TextBoxX)("CancelTextBoxX")
+        Box.Text = Password
+        GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Box, {New KeyEventArgs(Keys.F2)})
+    End Sub
+
     Public ReadOnly Property Running As Boolean
         Get
             Return Not Find(Of Button)("StartButtonX").Enabled
