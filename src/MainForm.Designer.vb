@@ -316,7 +316,6 @@ Partial Class MainForm
         '
         Me.UpdateButtonX.BackColor = System.Drawing.Color.FromArgb(CType(CType(232, Byte), Integer), CType(CType(166, Byte), Integer), CType(CType(49, Byte), Integer))
         Me.UpdateButtonX.ColorTable = DevComponents.DotNetBar.eButtonColor.Orange
-        Me.UpdateButtonX.Enabled = False
         Me.UpdateButtonX.Font = New System.Drawing.Font("Segoe UI", 9.75!, System.Drawing.FontStyle.Bold)
         Me.UpdateButtonX.Location = New System.Drawing.Point(117, 0)
         Me.UpdateButtonX.Name = "UpdateButtonX"

@@ -70,16 +70,29 @@ Public Class MainForm
         SetRunning(True)
     End Sub
 
-
     Private Sub SupportButtonX_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SupportButtonX.Click
+        OpenPage(My.Settings.SupportUrl)
+    End Sub
 
+    ''' <summary>
+    ''' Hands the address to the system, which opens it in the user's browser. Mono 6.8 on Linux
+    ''' gives up before it tries xdg-open for an address, so there xdg-open is started directly.
+    ''' </summary>
+    Private Sub OpenPage(ByVal Address As String)
+        If Environment.OSVersion.Platform = PlatformID.Unix Then
+            Process.Start("xdg-open", Address)
+        Else
+            Process.Start(Address)
+        End If
     End Sub
 
     Private Sub UpdateButtonX_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UpdateButtonX.Click
-
+        Using Dialog As New UpdateForm
+            Dialog.ShowDialog(Me)
+        End Using
     End Sub
 
     Private Sub HomeButtonX_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HomeButtonX.Click
-
+        OpenPage(My.Settings.HomePageUrl)
     End Sub
 End Class

@@ -63,6 +63,5 @@ Public Class ShutDownClass
         AdjustToken()
         ExitWindowsEx(EnumExitWindows.WE_REBOOT, 0)
     End Sub
-
 End Class
 #End Region

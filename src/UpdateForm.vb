@@ -73,6 +73,11 @@ Public Class UpdateForm
         WebClient = New WebClient()
     End Sub
 
+    Private Sub WebClient_DownloadProgressChanged(ByVal sender As Object, ByVal e As DownloadProgressChangedEventArgs) Handles WebClient.DownloadProgressChanged
+        SetProgressValue(e.ProgressPercentage)
+        SetProgressText(e.ProgressPercentage & "%")
+    End Sub
+
     Private Sub UpdateForm_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles Me.FormClosing
         Me.UpdateCancel = True
     End Sub

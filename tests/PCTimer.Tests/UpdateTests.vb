@@ -1,0 +1,125 @@
+Imports System.IO
+Imports System.IO.Compression
+Imports System.Net
+Imports System.Net.Sockets
+Imports System.Threading
+Imports DevComponents.DotNetBar.Controls
+
+''' <summary>
+''' The update dialog against an update server that each test starts on 127.0.0.1.
+''' </summary>
+Public Class UpdateTests
+    Implements IDisposable
+    Private ReadOnly Server As New HttpListener
+    Private ReadOnly Address As String
+    Private ServerDate As String
+    Private ReadOnly Package As New MemoryStream
+    Private ReadOnly Dialog As New PC_Timer.UpdateForm
+
+    Public Sub New()
+        Dim Probe As New TcpListener(IPAddress.Loopback, 0)
+        Probe.Start()
+        Address = "http://127.0.0.1:" & CType(Probe.LocalEndpoint, IPEndPoint).Port & "/"
+        Probe.Stop()
+        PC_Timer.My.MySettings.Default("DataUrl") = Address & "products.xml"
+        PC_Timer.My.MySettings.Default("DownloadUrl") = Address & "pctimer.zip"
+        Server.Prefixes.Add(Address)
+        Dialog.Show()
+    End Sub
+
+    Private Sub Serve()
+        Server.Start()
+        Dim Worker As New Thread(
+            Sub()
+                While Server.IsListening
+                    Dim Context As HttpListenerContext
+                    Try
+                        Context = Server.GetContext()
+                    Catch ex As HttpListenerException
+                        Exit While
+                    End Try
+                    If Context.Request.Url.AbsolutePath = "/products.xml" Then
+                        Dim Xml As Byte() = Text.Encoding.UTF8.GetBytes("<products><pctimer><date>" & ServerDate & "</date><version>9.9</version><info>Test</info></pctimer></products>")
+                        Context.Response.OutputStream.Write(Xml, 0, Xml.Length)
+                    Else
+                        ' In two halves, so the dialog sees the download under way.
+                        Dim Bytes As Byte() = Package.ToArray()
+                        Context.Response.ContentLength64 = Bytes.Length
+                        Context.Response.OutputStream.Write(Bytes, 0, Bytes.Length \ 2)
+                        Context.Response.OutputStream.Flush()
+                        Thread.Sleep(700)
+                        Context.Response.OutputStream.Write(Bytes, Bytes.Length \ 2, Bytes.Length - Bytes.Length \ 2)
+                    End If
+                    Context.Response.Close()
+                End While
+            End Sub)
+        Worker.IsBackground = True
+        Worker.Start()
+    End Sub
+
+    Private Function Label(ByVal Name As String) As String
+        Return Dialog.Controls.Find(Name, True).Single().Text
+    End Function
+
+    ''' <summary>Presses "Проверить" and runs the message loop until the second line reads Expected.</summary>
+    Private Sub CheckUntil(ByVal Expected As String, Optional ByVal WhileWaiting As Action = Nothing)
+        CType(Dialog.Controls.Find("CheckButtonX", True).Single(), Button).PerformClick()
+        Dim Until As Date = Now.AddSeconds(15)
+        While Label("SecondLabel") <> Expected AndAlso Now < Until
+            Application.DoEvents()
+            If WhileWaiting IsNot Nothing Then WhileWaiting()
+            Thread.Sleep(10)
+        End While
+        Assert.Equal(Expected, Label("SecondLabel"))
+    End Sub
+
+    <Fact>
+    Public Sub NewerVersionIsAskedForDownloadedAndUnpacked()
+        Dim FileName As String = "update-" & Guid.NewGuid().ToString() & ".txt"
+        Using Archive As New ZipArchive(Package, ZipArchiveMode.Create, True)
+            Using Writer As New StreamWriter(Archive.CreateEntry(FileName).Open())
+                Writer.Write(New String("x"c, 200000))
+            End Using
+        End Using
+        ServerDate = "2999-01-01"
+        Serve()
+        Dim Progress As ProgressBarX = CType(Dialog.Controls.Find("ProgressBarX", True).Single(), ProgressBarX)
+        Dim Asked As Boolean
+        Dim SeenUnderWay As Boolean
+        CheckUntil("Установка обновления успешно завершена",
+            Sub()
+                SeenUnderWay = SeenUnderWay OrElse (Progress.Value > 0 AndAlso Progress.Value < 100)
+                For Each Question As Form In Application.OpenForms.Cast(Of Form)().ToArray()
+                    If Question Is Dialog OrElse Question.Text <> "Обновление" Then Continue For
+                    Asked = True
+                    Question.Invoke(Sub() Question.Controls.OfType(Of Button)().First(Function(Choice) Choice.Text.Contains("Yes")).PerformClick())
+                Next
+            End Sub)
+        Dim Unpacked As String = Path.Combine(Path.GetDirectoryName(GetType(PC_Timer.UpdateForm).Assembly.Location), FileName)
+        Try
+            Assert.True(Asked)
+            Assert.True(SeenUnderWay)
+            Assert.Equal(100, Progress.Value)
+            Assert.True(File.Exists(Unpacked))
+        Finally
+            File.Delete(Unpacked)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub SameDateMeansNoUpdate()
+        ServerDate = PC_Timer.My.Resources.Date
+        Serve()
+        CheckUntil("Обновление отсутствует")
+    End Sub
+
+    <Fact>
+    Public Sub UnreachableServerIsAnUpdateError()
+        CheckUntil("Ошибка обновления")
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Dialog.Dispose()
+        Server.Close()
+    End Sub
+End Class
