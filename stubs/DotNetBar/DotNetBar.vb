@@ -174,12 +174,14 @@ Namespace DotNetBar
 
         Private Function TabBounds(ByVal Index As Integer) As Rectangle
             Dim Left As Integer = 0
-            For Each Item As TabItem In Tabs
-                Dim Width As Integer = TextRenderer.MeasureText(Item.Text, TabFont(Tabs.IndexOf(Item))).Width + 16
-                If Tabs.IndexOf(Item) = Index Then Return New Rectangle(Left, 2, Width, StripHeight - 2)
-                Left += Width
+            For Each Before As Integer In Enumerable.Range(0, Index)
+                Left += TabWidth(Before)
             Next
-            Return Rectangle.Empty
+            Return New Rectangle(Left, 2, TabWidth(Index), StripHeight - 2)
+        End Function
+
+        Private Function TabWidth(ByVal Index As Integer) As Integer
+            Return TextRenderer.MeasureText(Tabs(Index).Text, TabFont(Index)).Width + 16
         End Function
 
         Protected Overrides Sub OnPaint(ByVal e As PaintEventArgs)
