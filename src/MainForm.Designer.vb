@@ -21,7 +21,7 @@ Partial Class MainForm
     Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container()
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(MainForm))
-        Me.MainTimer = New System.Windows.Forms.Timer()
+        Me.MainTimer = New System.Windows.Forms.Timer(Me.components)
         Me.MainTabControl = New DevComponents.DotNetBar.TabControl()
         Me.TabControlPanel1 = New DevComponents.DotNetBar.TabControlPanel()
         Me.SecondLabelX = New DevComponents.DotNetBar.LabelX()

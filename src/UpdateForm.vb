@@ -67,6 +67,13 @@ Public Class UpdateForm
             CheckButtonX.Enabled = Enabled
         End If
     End Sub
+    Private Sub SetVisible(ByVal Item As Control, ByVal Visible As Boolean)
+        If Me.InvokeRequired Then
+            Me.Invoke(New Action(Of Control, Boolean)(AddressOf SetVisible), Item, Visible)
+        Else
+            Item.Visible = Visible
+        End If
+    End Sub
 
     Private Sub UpdateForm_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
         Me.ProgressBarX.Visible = False
@@ -102,6 +109,7 @@ Public Class UpdateForm
             Application.DoEvents()
             Dim XmlDocument As New XmlDocument
             XmlDocument.Load(XmlFile)
+            XmlFile.Close()
             Application.DoEvents()
             Dim xNode As XmlNode = XmlDocument.SelectSingleNode("products/pctimer")
             If xNode.SelectSingleNode("date").InnerText > My.Resources.[Date] Then
@@ -112,7 +120,7 @@ Public Class UpdateForm
                     SetButtonText("Отменить")
                     UpdateCancel = False
                     Dim DownloadThread As New Thread(AddressOf Me.DownloadThread)
-                    Me.ProgressBarX.Visible = True
+                    SetVisible(ProgressBarX, True)
                     DownloadThread.Start()
                 End If
                 Application.DoEvents()
@@ -153,8 +161,17 @@ Public Class UpdateForm
             SetText2("Пожалуйста, подождите")
             SetText3("Не закрывайте окно до окончания распаковки!")
             Directory.SetCurrentDirectory(My.Application.Info.DirectoryPath)
-            ZipFile.ExtractToDirectory(Path.Combine(Path.GetTempPath, "pctimer.update"), Directory.GetCurrentDirectory)
-            CheckButtonX.Visible = False
+            ' Files of the program that are already there are replaced; no entry lands outside its folder.
+            Dim Folder As String = Directory.GetCurrentDirectory.TrimEnd(Path.DirectorySeparatorChar) & Path.DirectorySeparatorChar
+            Using Archive As ZipArchive = ZipFile.OpenRead(Path.Combine(Path.GetTempPath, "pctimer.update"))
+                For Each Entry As ZipArchiveEntry In Archive.Entries
+                    Dim Target As String = Path.GetFullPath(Path.Combine(Folder, Entry.FullName))
+                    If Not Target.StartsWith(Folder) Then Throw New IOException(Entry.FullName)
+                    Directory.CreateDirectory(Path.GetDirectoryName(Target))
+                    If Entry.Name <> "" Then Entry.ExtractToFile(Target, True)
+                Next
+            End Using
+            SetVisible(CheckButtonX, False)
             SetProgressText("Обновление успешно установлено!")
             SetText1("Установка")
             SetText2("Установка обновления успешно завершена")

@@ -83,7 +83,14 @@ Public Class UpdateTests
         End Using
         ServerDate = "2999-01-01"
         Serve()
+        ' An earlier version of the file is already beside the program.
+        Dim Unpacked As String = Path.Combine(Path.GetDirectoryName(GetType(PC_Timer.UpdateForm).Assembly.Location), FileName)
+        File.WriteAllText(Unpacked, "old")
         Dim Progress As ProgressBarX = CType(Dialog.Controls.Find("ProgressBarX", True).Single(), ProgressBarX)
+        Dim ShownOffThread As Boolean
+        For Each Item As Control In {Progress, Dialog.Controls.Find("CheckButtonX", True).Single()}
+            AddHandler Item.VisibleChanged, Sub(Sender, e) ShownOffThread = ShownOffThread OrElse CType(Sender, Control).InvokeRequired
+        Next
         Dim Asked As Boolean
         Dim SeenUnderWay As Boolean
         CheckUntil("Установка обновления успешно завершена",
@@ -95,12 +102,12 @@ Public Class UpdateTests
                     Question.Invoke(Sub() Question.Controls.OfType(Of Button)().First(Function(Choice) Choice.Text.Contains("Yes")).PerformClick())
                 Next
             End Sub)
-        Dim Unpacked As String = Path.Combine(Path.GetDirectoryName(GetType(PC_Timer.UpdateForm).Assembly.Location), FileName)
         Try
             Assert.True(Asked)
             Assert.True(SeenUnderWay)
+            Assert.False(ShownOffThread)
             Assert.Equal(100, Progress.Value)
-            Assert.True(File.Exists(Unpacked))
+            Assert.Equal(200000, New FileInfo(Unpacked).Length)
         Finally
             File.Delete(Unpacked)
         End Try
