@@ -11,64 +11,66 @@ Public Class UpdateForm
 
     Private UpdateCancel As Boolean
 
+    ' The helpers below change a control on the dialog's thread. A closed dialog has no window left
+    ' to invoke on, so its controls are then changed directly, where nothing shows them.
     Private Sub SetText1(ByVal Message As String)
-        If Me.InvokeRequired Then
+        If Me.InvokeRequired AndAlso Me.IsHandleCreated Then
             Me.Invoke(New Action(Of String)(AddressOf SetText1), Message)
         Else
             FirstLabel.Text = Message
         End If
     End Sub
     Private Sub SetText2(ByVal Message As String)
-        If Me.InvokeRequired Then
+        If Me.InvokeRequired AndAlso Me.IsHandleCreated Then
             Me.Invoke(New Action(Of String)(AddressOf SetText2), Message)
         Else
             SecondLabel.Text = Message
         End If
     End Sub
     Private Sub SetText3(ByVal Message As String)
-        If Me.InvokeRequired Then
+        If Me.InvokeRequired AndAlso Me.IsHandleCreated Then
             Me.Invoke(New Action(Of String)(AddressOf SetText3), Message)
         Else
             ThirdLabel.Text = Message
         End If
     End Sub
     Private Sub SetButtonText(ByVal Caption As String)
-        If Me.InvokeRequired Then
+        If Me.InvokeRequired AndAlso Me.IsHandleCreated Then
             Me.Invoke(New Action(Of String)(AddressOf SetButtonText), Caption)
         Else
             CheckButtonX.Text = Caption
         End If
     End Sub
     Private Sub SetProgressText(ByVal Message As String)
-        If Me.InvokeRequired Then
+        If Me.InvokeRequired AndAlso Me.IsHandleCreated Then
             Me.Invoke(New Action(Of String)(AddressOf SetProgressText), Message)
         Else
             ProgressBarX.Text = Message
         End If
     End Sub
     Private Sub SetProgressValue(ByVal Value As Integer)
-        If Me.InvokeRequired Then
+        If Me.InvokeRequired AndAlso Me.IsHandleCreated Then
             Me.Invoke(New Action(Of Integer)(AddressOf SetProgressValue), Value)
         Else
             ProgressBarX.Value = Value
         End If
     End Sub
     Private Sub SetProgressColor(ByVal Value As eProgressBarItemColor)
-        If Me.InvokeRequired Then
+        If Me.InvokeRequired AndAlso Me.IsHandleCreated Then
             Me.Invoke(New Action(Of eProgressBarItemColor)(AddressOf SetProgressColor), Value)
         Else
             ProgressBarX.ColorTable = Value
         End If
     End Sub
     Private Sub SetEnabled(ByVal Enabled As Boolean)
-        If Me.InvokeRequired Then
+        If Me.InvokeRequired AndAlso Me.IsHandleCreated Then
             Me.Invoke(New Action(Of Boolean)(AddressOf SetEnabled), Enabled)
         Else
             CheckButtonX.Enabled = Enabled
         End If
     End Sub
     Private Sub SetVisible(ByVal Item As Control, ByVal Visible As Boolean)
-        If Me.InvokeRequired Then
+        If Me.InvokeRequired AndAlso Me.IsHandleCreated Then
             Me.Invoke(New Action(Of Control, Boolean)(AddressOf SetVisible), Item, Visible)
         Else
             Item.Visible = Visible

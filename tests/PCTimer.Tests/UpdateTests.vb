@@ -15,6 +15,8 @@ Public Class UpdateTests
     Private ServerDate As String
     Private ReadOnly Package As New MemoryStream
     Private ReadOnly Dialog As New PC_Timer.UpdateForm
+    ''' <summary>The dialog's second line, kept, as a closed dialog no longer holds its controls.</summary>
+    Private ReadOnly SecondLabel As Control = Dialog.Controls.Find("SecondLabel", True).Single()
 
     Public Sub New()
         Dim Probe As New TcpListener(IPAddress.Loopback, 0)
@@ -57,21 +59,27 @@ Public Class UpdateTests
         Worker.Start()
     End Sub
 
-    Private Function Label(ByVal Name As String) As String
-        Return Dialog.Controls.Find(Name, True).Single().Text
-    End Function
-
     ''' <summary>Presses "Проверить" and runs the message loop until the second line reads Expected.</summary>
     Private Sub CheckUntil(ByVal Expected As String, Optional ByVal WhileWaiting As Action = Nothing)
         CType(Dialog.Controls.Find("CheckButtonX", True).Single(), Button).PerformClick()
         Dim Until As Date = Now.AddSeconds(15)
-        While Label("SecondLabel") <> Expected AndAlso Now < Until
+        While SecondLabel.Text <> Expected AndAlso Now < Until
             Application.DoEvents()
             If WhileWaiting IsNot Nothing Then WhileWaiting()
             Thread.Sleep(10)
         End While
-        Assert.Equal(Expected, Label("SecondLabel"))
+        Assert.Equal(Expected, SecondLabel.Text)
     End Sub
+
+    ''' <summary>Answers "Yes" to the question "Обновление", if it is open; tells whether it was.</summary>
+    Private Function AnswerYes() As Boolean
+        For Each Question As Form In Application.OpenForms.Cast(Of Form)().ToArray()
+            If Question Is Dialog OrElse Question.Text <> "Обновление" Then Continue For
+            Question.Invoke(Sub() Question.Controls.OfType(Of Button)().First(Function(Choice) Choice.Text.Contains("Yes")).PerformClick())
+            Return True
+        Next
+        Return False
+    End Function
 
     <Fact>
     Public Sub NewerVersionIsAskedForDownloadedAndUnpacked()
@@ -96,11 +104,7 @@ Public Class UpdateTests
         CheckUntil("Установка обновления успешно завершена",
             Sub()
                 SeenUnderWay = SeenUnderWay OrElse (Progress.Value > 0 AndAlso Progress.Value < 100)
-                For Each Question As Form In Application.OpenForms.Cast(Of Form)().ToArray()
-                    If Question Is Dialog OrElse Question.Text <> "Обновление" Then Continue For
-                    Asked = True
-                    Question.Invoke(Sub() Question.Controls.OfType(Of Button)().First(Function(Choice) Choice.Text.Contains("Yes")).PerformClick())
-                Next
+                Asked = AnswerYes() OrElse Asked
             End Sub)
         Try
             Assert.True(Asked)
@@ -111,6 +115,21 @@ Public Class UpdateTests
         Finally
             File.Delete(Unpacked)
         End Try
+    End Sub
+
+    <Fact>
+    Public Sub ClosingTheDialogCancelsTheDownload()
+        Using Archive As New ZipArchive(Package, ZipArchiveMode.Create, True)
+            Archive.CreateEntry("update-" & Guid.NewGuid().ToString() & ".txt")
+        End Using
+        ServerDate = "2999-01-01"
+        Serve()
+        Dim Progress As ProgressBarX = CType(Dialog.Controls.Find("ProgressBarX", True).Single(), ProgressBarX)
+        CheckUntil("Скачивание отменено",
+            Sub()
+                AnswerYes()
+                If Progress.Value > 0 AndAlso Not Dialog.IsDisposed Then Dialog.Close()
+            End Sub)
     End Sub
 
     <Fact>
