@@ -23,8 +23,8 @@ Public Class ShutDownClass
     ''' Must match the native 64-bit LUID layout, low part first.
     ''' </summary>
     Private Structure LUID
-        Dim UsedPart As Int32
-        Dim IgnoredForNowHigh32BitPart As Int32
+        Dim LowPart As Int32
+        Dim HighPart As Int32
     End Structure
     ''' <summary>
     ''' Holds exactly one privilege entry inline, so PrivilegeCount must be 1 when this is
@@ -32,7 +32,7 @@ Public Class ShutDownClass
     ''' </summary>
     Private Structure TOKEN_PRIVILEGES
         Dim PrivilegeCount As Int32
-        Dim TheLuid As LUID
+        Dim Luid As LUID
         Dim Attributes As Int32
     End Structure
     Private Sub AdjustToken()
@@ -44,7 +44,7 @@ Public Class ShutDownClass
         Dim PreviousState As TOKEN_PRIVILEGES
         Dim ReturnLength As Int32
         OpenProcessToken(GetCurrentProcess(), TOKEN_ADJUST_PRIVILEGES Or TOKEN_QUERY, TokenHandle)
-        LookupPrivilegeValue("", "SeShutdownPrivilege", NewState.TheLuid)
+        LookupPrivilegeValue("", "SeShutdownPrivilege", NewState.Luid)
         NewState.PrivilegeCount = 1
         NewState.Attributes = SE_PRIVILEGE_ENABLED
         AdjustTokenPrivileges(TokenHandle, 0, NewState, Len(PreviousState), PreviousState, ReturnLength)
