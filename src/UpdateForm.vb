@@ -115,10 +115,8 @@ Public Class UpdateForm
             Application.DoEvents()
             Dim xNode As XmlNode = XmlDocument.SelectSingleNode("products/pctimer")
             If xNode.SelectSingleNode("date").InnerText > My.Resources.[Date] Then
-                Dim Result As DialogResult
-                Result = MessageBox.Show("Найдено обновление до версии " + xNode.SelectSingleNode("version").InnerText + " от " + xNode.SelectSingleNode("date").InnerText + "." + vbNewLine + xNode.SelectSingleNode("info").InnerText + vbNewLine + vbNewLine +
-                                "Скачать?", "Обновление", MessageBoxButtons.YesNo, MessageBoxIcon.Information)
-                If Result = Windows.Forms.DialogResult.Yes Then
+                If MessageBox.Show("Найдено обновление до версии " + xNode.SelectSingleNode("version").InnerText + " от " + xNode.SelectSingleNode("date").InnerText + "." + vbNewLine + xNode.SelectSingleNode("info").InnerText + vbNewLine + vbNewLine +
+                                "Скачать?", "Обновление", MessageBoxButtons.YesNo, MessageBoxIcon.Information) = Windows.Forms.DialogResult.Yes Then
                     SetButtonText("Отменить")
                     UpdateCancel = False
                     Dim DownloadThread As New Thread(AddressOf Me.DownloadThread)
